@@ -25,15 +25,20 @@ Module Zukei
     End Function
 
     ''' <summary>
-    ''' Writes st on the bisector of the angle p1-v-p2, far enough from v to lie inside the angle.
+    ''' Marks the angle p1-v-p2 with an arc and writes st on its bisector, far enough from v to lie
+    ''' inside the angle.
     ''' </summary>
     Sub kaku(g As Graphics, fnt As Font, v As PointF, p1 As PointF, p2 As PointF, st As String)
         Dim t1 As Double = Math.Atan2(p1.Y - v.Y, p1.X - v.X)
         Dim t2 As Double = Math.Atan2(p2.Y - v.Y, p2.X - v.X)
+        Dim sweep As Double = (t2 - t1) * 180 / Math.PI
+        If sweep > 180 Then sweep -= 360
+        If sweep < -180 Then sweep += 360
+        g.DrawArc(Pens.Black, v.X - 10, v.Y - 10, 20, 20, CSng(t1 * 180 / Math.PI), CSng(sweep))
         Dim bx As Double = Math.Cos(t1) + Math.Cos(t2)
         Dim by As Double = Math.Sin(t1) + Math.Sin(t2)
         Dim l As Double = Math.Sqrt(bx * bx + by * by) ' 2cos(θ/2)
-        Dim d As Double = Math.Min(60, 16 / Math.Sqrt(1 - l * l / 4)) ' 16/sin(θ/2)
+        Dim d As Double = Math.Min(45, 16 / Math.Sqrt(1 - l * l / 4)) ' 16/sin(θ/2)
         Dim sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
         g.DrawString(st, fnt, Brushes.Black, CSng(v.X + bx / l * d), CSng(v.Y + by / l * d), sf)
     End Sub

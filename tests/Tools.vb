@@ -17,10 +17,12 @@ Module Tools
 
     Sub Invoke(o As Object, name As String, ParamArray args() As Object)
         Dim t As Type = o.GetType()
-        Do Until t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) IsNot Nothing
+        Dim m As MethodInfo = Nothing
+        Do While m Is Nothing
+            m = t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
             t = t.BaseType
         Loop
-        t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(o, args)
+        m.Invoke(o, args)
     End Sub
 
     ''' <summary>Lets the shown forms paint.</summary>

@@ -59,6 +59,7 @@ Public Class Form21
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Form23.Close() '開いている答えは閉じ、今の問題の答えを読み直す
         Form23.Show()
     End Sub
 End Class

@@ -61,6 +61,7 @@ Public Class Form31
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Form33.Close() '開いている答えは閉じ、今の問題の答えを読み直す
         Form33.Show()
     End Sub
 End Class

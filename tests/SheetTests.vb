@@ -103,35 +103,51 @@ Public Class SheetTests
     <Theory>
     <InlineData(2)>
     <InlineData(3)>
+    Sub AnswerButtonOfANewSetShowsTheNewAnswers(s As Integer)
+        OpenAnswers(s)
+        OpenProblems(s).Close()
+        Pump()
+        Dim sheet As Form = OpenAnswers(s)
+        Dim expected() As Integer = If(s = 2, Forms.Form21.monkota, Forms.Form31.monkota)
+        Assert.True(sheet.Visible)
+        Assert.Equal(expected.Take(13), CType(Field(sheet, "monkota"), Integer()).Take(13))
+    End Sub
+
+    <Theory>
+    <InlineData(2)>
+    <InlineData(3)>
     Sub PrintCapturesTheSheetWithoutTheButtonAndDrawsItAt75(s As Integer)
         Dim sheet As Form = OpenAnswers(s)
         Dim pb As PictureBox = sheet.Controls("PictureBox1")
         Dim btn As Button = sheet.Controls("Button1")
-        Dim capture As Bitmap = Nothing
-        Dim page As New Bitmap(900, 400)
-        Dim n As Integer = Answer(Sub() btn.PerformClick(),
-            Sub()
-                capture = CType(Field(sheet, "memoryImage"), Bitmap).Clone()
-                Invoke(sheet, "PrintDocument1_PrintPage", Nothing,
-                       New PrintPageEventArgs(Graphics.FromImage(page), Rectangle.Empty, Rectangle.Empty, Nothing))
-            End Sub, "OK")
-        Assert.Equal(1, n)
-        Assert.True(btn.Visible)
-        Dim img As Bitmap = pb.Image
-        For y = 0 To Math.Min(pb.Height, 600) - 1 Step 2
-            For x = 0 To Math.Min(pb.Width, 600) - 1 Step 2
-                Assert.Equal(img.GetPixel(x, y).ToArgb(), capture.GetPixel(pb.Left + x, pb.Top + y).ToArgb())
+        ' The second print starts from the colours the first one left behind.
+        For i = 1 To 2
+            Dim capture As Bitmap = Nothing
+            Dim page As New Bitmap(900, 400)
+            Dim n As Integer = Answer(Sub() btn.PerformClick(),
+                Sub()
+                    capture = CType(Field(sheet, "memoryImage"), Bitmap).Clone()
+                    Invoke(sheet, "PrintDocument1_PrintPage", Nothing,
+                           New PrintPageEventArgs(Graphics.FromImage(page), Rectangle.Empty, Rectangle.Empty, Nothing))
+                End Sub, "OK")
+            Assert.Equal(1, n)
+            Assert.True(btn.Visible)
+            Dim img As Bitmap = pb.Image
+            For y = 0 To Math.Min(pb.Height, 600) - 1 Step 2
+                For x = 0 To Math.Min(pb.Width, 600) - 1 Step 2
+                    Assert.Equal(img.GetPixel(x, y).ToArgb(), capture.GetPixel(pb.Left + x, pb.Top + y).ToArgb())
+                Next
             Next
-        Next
-        For y = btn.Top To btn.Bottom - 1
-            For x = btn.Left To btn.Right - 1
-                Assert.Equal(Color.White.ToArgb(), capture.GetPixel(x, y).ToArgb())
+            For y = btn.Top To btn.Bottom - 1
+                For x = btn.Left To btn.Right - 1
+                    Assert.Equal(Color.White.ToArgb(), capture.GetPixel(x, y).ToArgb())
+                Next
             Next
-        Next
-        Assert.Equal(0, page.GetPixel(74, 74).A)
-        For y = 0 To 300 Step 2
-            For x = 0 To 600 Step 2
-                Assert.Equal(capture.GetPixel(x, y).ToArgb(), page.GetPixel(75 + x, 75 + y).ToArgb())
+            Assert.Equal(0, page.GetPixel(74, 74).A)
+            For y = 0 To 300 Step 2
+                For x = 0 To 600 Step 2
+                    Assert.Equal(capture.GetPixel(x, y).ToArgb(), page.GetPixel(75 + x, 75 + y).ToArgb())
+                Next
             Next
         Next
     End Sub

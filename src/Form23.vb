@@ -118,7 +118,7 @@ Public Class Form23
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Button1.Hide()
         Me.BackColor = Color.White
-        Me.Refresh()
+        Application.DoEvents()
         PrintForm(Me)
         Me.BackColor = SystemColors.Control
         Button1.Show()

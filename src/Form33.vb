@@ -133,7 +133,7 @@ Public Class Form33
         ' colour, not the designer's white.
         Button1.Hide()
         Me.BackColor = Color.White
-        Me.Refresh()
+        Application.DoEvents()
         PrintForm(Me)
         Me.BackColor = SystemColors.Control
         Button1.Show()

@@ -143,6 +143,11 @@ Public Class SheetTests
                     Assert.Equal(Color.White.ToArgb(), capture.GetPixel(x, y).ToArgb())
                 Next
             Next
+            For y = 0 To capture.Height - 1 Step 2
+                For x = 0 To capture.Width - 1 Step 2
+                    Assert.NotEqual(SystemColors.Control.ToArgb(), capture.GetPixel(x, y).ToArgb())
+                Next
+            Next
             Assert.Equal(0, page.GetPixel(74, 74).A)
             For y = 0 To 300 Step 2
                 For x = 0 To 600 Step 2

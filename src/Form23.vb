@@ -49,7 +49,8 @@ Public Class Form23
     ''' <summary>
     ''' The image is captured before the print dialog opens, so the dialog does not appear in it.
     ''' pd.Print runs the PrintPage handler before it returns, so memoryImage is disposed only after
-    ''' its last use, and it is disposed even when printing is cancelled.
+    ''' its last use, and it is disposed, with pd and the dialog, even when printing is cancelled or
+    ''' throws.
     ''' </summary>
     Public Sub PrintForm(ByVal frm As Form)
         ' フォームのグラフィック イメージを取得し、memoryImage に格納する。
@@ -62,12 +63,17 @@ Public Class Form23
         Dim dgPrint As New PrintDialog()
         dgPrint.Document = pd
         '印刷ダイアログを表示する
-        If dgPrint.ShowDialog() = DialogResult.OK Then
-            '印刷ボタンがクリックされたとき、印刷を開始する
-            pd.Print()
-        End If
-        ' 後処理。
-        memoryImage.Dispose()
+        Try
+            If dgPrint.ShowDialog() = DialogResult.OK Then
+                '印刷ボタンがクリックされたとき、印刷を開始する
+                pd.Print()
+            End If
+        Finally
+            ' 後処理。
+            memoryImage.Dispose()
+            pd.Dispose()
+            dgPrint.Dispose()
+        End Try
     End Sub 'PrintForm
 
     ' コントロールのグラフィック イメージをキャプチャする。
@@ -113,14 +119,15 @@ Public Class Form23
 
     ''' <summary>
     ''' The button is hidden and the background set to white before the capture, so neither shows in
-    ''' the printout.
+    ''' the printout. Both are restored afterwards.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim iro As Color = Me.BackColor
         Button1.Hide()
         Me.BackColor = Color.White
         Application.DoEvents()
         PrintForm(Me)
-        Me.BackColor = SystemColors.Control
+        Me.BackColor = iro
         Button1.Show()
     End Sub
 

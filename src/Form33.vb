@@ -64,13 +64,19 @@ Public Class Form33
         dlg.Document = pd
         '印刷の実行
         'ダイアログを表示する
-        If dlg.ShowDialog() = DialogResult.OK Then
-            '印刷する
-            pd.Print()
-        End If
-        ' Printing finishes inside pd.Print, so the capture is no longer needed here. It is
-        ' disposed whether or not the dialog was accepted.
-        memoryImage.Dispose()
+        Try
+            If dlg.ShowDialog() = DialogResult.OK Then
+                '印刷する
+                pd.Print()
+            End If
+        Finally
+            ' Printing finishes inside pd.Print, so the capture is no longer needed here. It is
+            ' disposed, with the document and the dialog, whether the dialog was accepted or not
+            ' and even when printing throws.
+            memoryImage.Dispose()
+            pd.Dispose()
+            dlg.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -129,13 +135,13 @@ Public Class Form33
     'プリントアウト
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' The button is hidden and the background set to white before the capture so the button
-        ' does not appear in the printout. Afterwards the background becomes the system control
-        ' colour, not the designer's white.
+        ' does not appear in the printout. Afterwards the background is restored.
+        Dim iro As Color = Me.BackColor
         Button1.Hide()
         Me.BackColor = Color.White
         Application.DoEvents()
         PrintForm(Me)
-        Me.BackColor = SystemColors.Control
+        Me.BackColor = iro
         Button1.Show()
         '印刷
     End Sub

@@ -137,7 +137,7 @@ Public Class Form23
     ''' and each new line is 40 pixels lower. An empty st draws nothing.
     ''' </summary>
     Sub gyou(ByVal st As String, ByVal su As Integer)
-        Dim beki, w, spase, d, suu As Integer
+        Dim beki, spase, d, suu As Integer
         d = 40  '行間
         suu = 0
         beki = 0
@@ -171,7 +171,6 @@ Public Class Form23
                     st &= " "
                     st = st.Remove(0, 1)
                 End If
-                w = beki '説明用
                 spase = 0
                 suu = suu + d
                 beki = 0
@@ -184,7 +183,7 @@ Public Class Form23
     ''' markers.
     ''' </summary>
     Sub gyou2(ByVal xx As Integer, ByVal yy As Integer, ByVal st As String, ByVal su As Integer)
-        Dim beki, w, spase, d, p As Integer
+        Dim beki, spase, d, p As Integer
         d = 40  '行間
         yy = 12 + yy
         beki = 0
@@ -308,7 +307,6 @@ Public Class Form23
                     st &= " "
                     st = st.Remove(0, 1)
                 End If
-                w = beki '説明用
                 spase = 0
                 yy = yy + d
                 beki = 0
@@ -320,7 +318,7 @@ Public Class Form23
     ''' Same as gyou2 but draws on g3 instead of g.
     ''' </summary>
     Sub gyou23(ByVal xx As Integer, ByVal yy As Integer, ByVal st As String, ByVal su As Integer) ' 位置xx，ｙｙ
-        Dim beki, w, spase, d, p As Integer
+        Dim beki, spase, d, p As Integer
         d = 40  '行間
         yy = 12 + yy
         beki = 0
@@ -424,7 +422,6 @@ Public Class Form23
                     st &= " "
                     st = st.Remove(0, 1)
                 End If
-                w = beki '説明用
                 spase = 0
                 yy = yy + d
                 beki = 0

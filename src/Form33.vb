@@ -152,8 +152,7 @@ Public Class Form33
     ''' handles lowercase letters and "^" only.
     ''' </summary>
     Sub gyou(st As String, su As Integer)
-        Dim xx, px As Integer
-        Dim py As Integer = 40
+        Dim xx, py As Integer
         py = 0
         xx = 0
         Dim x2 As Integer = 0
@@ -184,7 +183,6 @@ Public Class Form33
                     st = st.Remove(0, 1)
                 End If
 
-                px = xx
                 x2 = 0
                 py = py + 40
                 xx = 0
@@ -203,7 +201,7 @@ Public Class Form33
         yyy = 12 + yyy
         xx = 0
         Dim x2 As Integer = 0
-        Dim px, i, p, HH As Integer
+        Dim i, p, HH As Integer
         Dim bun, bun2 As String
         Dim bun22 As String
         For s = 1 To st.Length
@@ -291,7 +289,6 @@ Public Class Form33
                     st = st & " "
                     st = st.Remove(0, 1)
                 End If
-                px = xx
                 x2 = 0
                 yyy = yyy + py
                 xx = 0
@@ -309,7 +306,7 @@ Public Class Form33
         yyy = 12 + yyy
         xx = 0
         Dim x2 As Integer = 0
-        Dim px, i, p, HH As Integer
+        Dim i, p, HH As Integer
         Dim bun, bun2 As String
         Dim bun22 As String
         ' The pass count is fixed from the starting length, and each pass removes one character at
@@ -409,7 +406,6 @@ Public Class Form33
                     st = st & " "
                     st = st.Remove(0, 1)
                 End If
-                px = xx
                 x2 = 0
                 yyy = yyy + py
                 xx = 0

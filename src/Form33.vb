@@ -197,7 +197,7 @@ Public Class Form33
     ''' </summary>
     Sub gyou2(xxx As Integer, yyy As Integer, st As String, su As Integer)
         Dim xx As Integer
-        Dim py As Integer = 40
+        Dim d As Integer = 40
         yyy = 12 + yyy
         xx = 0
         Dim x2 As Integer = 0
@@ -290,7 +290,7 @@ Public Class Form33
                     st = st.Remove(0, 1)
                 End If
                 x2 = 0
-                yyy = yyy + py
+                yyy = yyy + d
                 xx = 0
 
             End If
@@ -300,7 +300,7 @@ Public Class Form33
     End Sub
     Sub gyou23(xxx As Integer, yyy As Integer, st As String, su As Integer)
         Dim xx As Integer
-        Dim py As Integer = 40
+        Dim d As Integer = 40
         ' The caller passes y-13 and 12 is added here, so the answer sits one pixel above the
         ' number label drawn at y. For example, y=20 gives 19.
         yyy = 12 + yyy
@@ -407,7 +407,7 @@ Public Class Form33
                     st = st.Remove(0, 1)
                 End If
                 x2 = 0
-                yyy = yyy + py
+                yyy = yyy + d
                 xx = 0
 
             End If

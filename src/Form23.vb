@@ -255,28 +255,28 @@ Public Class Form23
                                         If ms = "1" Then
                                             g.DrawString(ma, fnt, Brushes.Black, xx + beki, yy)
                                             beki = beki + ma.Length * 15
-                                            spase = spase + ma.ToString.Length
+                                            spase = spase + ma.Length
                                         Else
                                             ' Stacked fraction: the shorter part is shifted 7
                                             ' pixels per missing digit to centre it. For "#1/12#",
                                             ' mf = 7, the bar width mf2 = 2*13+5 = 31, and the pen
                                             ' advances 31+12 = 43.
-                                            If ma.ToString.Length < ms.ToString.Length Then
-                                                mf = (ms.ToString.Length - ma.ToString.Length) * 7
-                                                g.DrawString(ma.ToString, fnt, Brushes.Black, xx + beki + 5 + mf, yy - 12)
-                                                g.DrawString(ms.ToString, fnt, Brushes.Black, xx + beki + 5, 23 + yy - 12)
-                                                mf2 = ms.ToString.Length * 13 + 5
+                                            If ma.Length < ms.Length Then
+                                                mf = (ms.Length - ma.Length) * 7
+                                                g.DrawString(ma, fnt, Brushes.Black, xx + beki + 5 + mf, yy - 12)
+                                                g.DrawString(ms, fnt, Brushes.Black, xx + beki + 5, 23 + yy - 12)
+                                                mf2 = ms.Length * 13 + 5
                                                 g.DrawLine(pen1b, xx + beki + 5, 25 + yy - 12, xx + beki + mf2 + 7, 25 + yy - 12)
                                                 beki = beki + mf2 + 7 + 5
-                                                spase = spase + ms.ToString.Length + 1
+                                                spase = spase + ms.Length + 1
                                             Else
-                                                mf = (ma.ToString.Length - ms.ToString.Length) * 7
-                                                g.DrawString(ma.ToString, fnt, Brushes.Black, xx + beki + 5, yy - 12)
-                                                g.DrawString(ms.ToString, fnt, Brushes.Black, xx + beki + 5 + mf, 23 + yy - 12)
-                                                mf2 = ma.ToString.Length * 13 + 5
+                                                mf = (ma.Length - ms.Length) * 7
+                                                g.DrawString(ma, fnt, Brushes.Black, xx + beki + 5, yy - 12)
+                                                g.DrawString(ms, fnt, Brushes.Black, xx + beki + 5 + mf, 23 + yy - 12)
+                                                mf2 = ma.Length * 13 + 5
                                                 g.DrawLine(pen1b, xx + beki + 5, 25 + yy - 12, xx + beki + mf2 + 7, 25 + yy - 12)
                                                 beki = beki + mf2 + 7 + 5
-                                                spase = spase + ma.ToString.Length + 1
+                                                spase = spase + ma.Length + 1
                                             End If
                                         End If
                                     End If
@@ -379,24 +379,24 @@ Public Class Form23
                                         If ms = "1" Then
                                             g3.DrawString(ma, fnt, Brushes.Black, xx + beki, yy)
                                             beki = beki + ma.Length * 15
-                                            spase = spase + ma.ToString.Length
+                                            spase = spase + ma.Length
                                         Else
-                                            If ma.ToString.Length < ms.ToString.Length Then
-                                                mf = (ms.ToString.Length - ma.ToString.Length) * 7
-                                                g3.DrawString(ma.ToString, fnt, Brushes.Black, xx + beki + 5 + mf, yy - 12)
-                                                g3.DrawString(ms.ToString, fnt, Brushes.Black, xx + beki + 5, 23 + yy - 12)
-                                                mf2 = ms.ToString.Length * 13 + 5
+                                            If ma.Length < ms.Length Then
+                                                mf = (ms.Length - ma.Length) * 7
+                                                g3.DrawString(ma, fnt, Brushes.Black, xx + beki + 5 + mf, yy - 12)
+                                                g3.DrawString(ms, fnt, Brushes.Black, xx + beki + 5, 23 + yy - 12)
+                                                mf2 = ms.Length * 13 + 5
                                                 g3.DrawLine(pen1b, xx + beki + 5, 25 + yy - 12, xx + beki + mf2 + 7, 25 + yy - 12)
                                                 beki = beki + mf2 + 7 + 5
-                                                spase = spase + ms.ToString.Length + 1
+                                                spase = spase + ms.Length + 1
                                             Else
-                                                mf = (ma.ToString.Length - ms.ToString.Length) * 7
-                                                g3.DrawString(ma.ToString, fnt, Brushes.Black, xx + beki + 5, yy - 12)
-                                                g3.DrawString(ms.ToString, fnt, Brushes.Black, xx + beki + 5 + mf, 23 + yy - 12)
-                                                mf2 = ma.ToString.Length * 13 + 5
+                                                mf = (ma.Length - ms.Length) * 7
+                                                g3.DrawString(ma, fnt, Brushes.Black, xx + beki + 5, yy - 12)
+                                                g3.DrawString(ms, fnt, Brushes.Black, xx + beki + 5 + mf, 23 + yy - 12)
+                                                mf2 = ma.Length * 13 + 5
                                                 g3.DrawLine(pen1b, xx + beki + 5, 25 + yy - 12, xx + beki + mf2 + 7, 25 + yy - 12)
                                                 beki = beki + mf2 + 7 + 5
-                                                spase = spase + ma.ToString.Length + 1
+                                                spase = spase + ma.Length + 1
                                             End If
                                         End If
                                     End If

@@ -251,25 +251,25 @@ Public Class Form33
                     '分数の分母が 1 の時
                     g.DrawString(bun, fnt, Brushes.Black, xxx + xx, yyy)
                     xx = xx + bun.Length * 15
-                    x2 = x2 + bun.ToString.Length
-                ElseIf bun.ToString.Length < bun2.ToString.Length Then
+                    x2 = x2 + bun.Length
+                ElseIf bun.Length < bun2.Length Then
                     '小さい分数の時
-                    p = (bun2.ToString.Length - bun.ToString.Length) * 7
-                    g.DrawString(bun.ToString, fnt, Brushes.Black, xxx + xx + 5 + p, yyy - 12)
-                    g.DrawString(bun2.ToString, fnt, Brushes.Black, xxx + xx + 5, 23 + yyy - 12)
-                    HH = bun2.ToString.Length * 13 + 5
+                    p = (bun2.Length - bun.Length) * 7
+                    g.DrawString(bun, fnt, Brushes.Black, xxx + xx + 5 + p, yyy - 12)
+                    g.DrawString(bun2, fnt, Brushes.Black, xxx + xx + 5, 23 + yyy - 12)
+                    HH = bun2.Length * 13 + 5
                     g.DrawLine(pen1b, xxx + xx + 5, 25 + yyy - 12, xxx + xx + HH + 7, 25 + yyy - 12)
                     xx = xx + HH + 7 + 5
-                    x2 = x2 + bun2.ToString.Length + 1
+                    x2 = x2 + bun2.Length + 1
                 Else
                     '大きい分数の時
-                    p = (bun.ToString.Length - bun2.ToString.Length) * 7
-                    g.DrawString(bun.ToString, fnt, Brushes.Black, xxx + xx + 5, yyy - 12)
-                    g.DrawString(bun2.ToString, fnt, Brushes.Black, xxx + xx + 5 + p, 23 + yyy - 12)
-                    HH = bun.ToString.Length * 13 + 5
+                    p = (bun.Length - bun2.Length) * 7
+                    g.DrawString(bun, fnt, Brushes.Black, xxx + xx + 5, yyy - 12)
+                    g.DrawString(bun2, fnt, Brushes.Black, xxx + xx + 5 + p, 23 + yyy - 12)
+                    HH = bun.Length * 13 + 5
                     g.DrawLine(pen1b, xxx + xx + 5, 25 + yyy - 12, xxx + xx + HH + 7, 25 + yyy - 12)
                     xx = xx + HH + 7 + 5
-                    x2 = x2 + bun.ToString.Length + 1
+                    x2 = x2 + bun.Length + 1
                 End If
 
             Else
@@ -360,25 +360,25 @@ Public Class Form33
                     '分数の分母が 1 の時
                     g3.DrawString(bun, fnt, Brushes.Black, xxx + xx, yyy)
                     xx = xx + bun.Length * 15
-                    x2 = x2 + bun.ToString.Length
-                ElseIf bun.ToString.Length < bun2.ToString.Length Then
+                    x2 = x2 + bun.Length
+                ElseIf bun.Length < bun2.Length Then
                     '小さい分数の時
-                    p = (bun2.ToString.Length - bun.ToString.Length) * 7
-                    g3.DrawString(bun.ToString, fnt, Brushes.Black, xxx + xx + 5 + p, yyy - 12)
-                    g3.DrawString(bun2.ToString, fnt, Brushes.Black, xxx + xx + 5, 23 + yyy - 12)
-                    HH = bun2.ToString.Length * 13 + 5
+                    p = (bun2.Length - bun.Length) * 7
+                    g3.DrawString(bun, fnt, Brushes.Black, xxx + xx + 5 + p, yyy - 12)
+                    g3.DrawString(bun2, fnt, Brushes.Black, xxx + xx + 5, 23 + yyy - 12)
+                    HH = bun2.Length * 13 + 5
                     g3.DrawLine(pen1b, xxx + xx + 5, 25 + yyy - 12, xxx + xx + HH + 7, 25 + yyy - 12)
                     xx = xx + HH + 7 + 5
-                    x2 = x2 + bun2.ToString.Length + 1
+                    x2 = x2 + bun2.Length + 1
                 Else
                     '大きい分数の時
-                    p = (bun.ToString.Length - bun2.ToString.Length) * 7
-                    g3.DrawString(bun.ToString, fnt, Brushes.Black, xxx + xx + 5, yyy - 12)
-                    g3.DrawString(bun2.ToString, fnt, Brushes.Black, xxx + xx + 5 + p, 23 + yyy - 12)
-                    HH = bun.ToString.Length * 13 + 5
+                    p = (bun.Length - bun2.Length) * 7
+                    g3.DrawString(bun, fnt, Brushes.Black, xxx + xx + 5, yyy - 12)
+                    g3.DrawString(bun2, fnt, Brushes.Black, xxx + xx + 5 + p, 23 + yyy - 12)
+                    HH = bun.Length * 13 + 5
                     g3.DrawLine(pen1b, xxx + xx + 5, 25 + yyy - 12, xxx + xx + HH + 7, 25 + yyy - 12)
                     xx = xx + HH + 7 + 5
-                    x2 = x2 + bun.ToString.Length + 1
+                    x2 = x2 + bun.Length + 1
                 End If
 
             Else
